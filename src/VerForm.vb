@@ -1,0 +1,5 @@
+Imports System.Windows.Forms
+
+Public Class VerForm
+
+End Class
