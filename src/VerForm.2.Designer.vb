@@ -15,6 +15,7 @@ Partial Class VerForm
     End Sub
 
     'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
 
     'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
     'Windows フォーム デザイナーを使用して変更できます。  
@@ -103,6 +104,8 @@ Partial Class VerForm
         Me.PerformLayout()
 
     End Sub
+    Private WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents VERSION As System.Windows.Forms.Label
     Friend WithEvents Credit As System.Windows.Forms.Label
     Friend WithEvents Timer1 As System.Windows.Forms.Timer

@@ -1,4 +1,4 @@
-Public Class VerForm
+Partial Public Class VerForm
 
     Private Sub VerForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Me.Timer1.Enabled = True

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
 
-Public Class VerForm
+Partial Public Class VerForm
 
 End Class
