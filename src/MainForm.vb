@@ -219,7 +219,7 @@ Public Class MainForm
         Me.ProgressBar1.Value = 20
         Me.Refresh()
         winHttp1.Option(6) = False '自動リダイレクト無効
-        winHttp1.Open("GET", "http://www.google.co.jp/", False)
+        winHttp1.Open("GET", My.Settings.CheckURL, False)
         winHttp1.Send()
         If winHttp1.Status <> 302 Then
             Me.ToolStripStatusLabel1.Text = "ログインURL取得失敗"
@@ -251,12 +251,12 @@ Public Class MainForm
         Me.ToolStripStatusLabel1.Text = "ログイン中"
         Me.ProgressBar1.Value = 60
         Me.Refresh()
-        winHttp1.Open("GET", "https://wnet.nagoya-u.ac.jp/nu-wnet2/process.php?NASip=" & Sep3(1) & "&NASpo=" & Sep4(1) & "&username=" & ID & "&password=" & PASS, False)
+        winHttp1.Open("GET", My.Settings.LoginURL & "?NASip=" & Sep3(1) & "&NASpo=" & Sep4(1) & "&username=" & ID & "&password=" & PASS, False)
         winHttp1.Send()
         ' ログイン実行終了
         Me.ToolStripStatusLabel1.Text = "ログイン中確認"
         Me.ProgressBar1.Value = 80
-        winHttp1.Open("GET", "http://www.google.co.jp/", False)
+        winHttp1.Open("GET", My.Settings.CheckURL, False)
         winHttp1.Send()
         ' ログイン確認
         If winHttp1.Status <> 200 Then

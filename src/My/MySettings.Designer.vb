@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.google.co.jp/")> _
+        Public ReadOnly Property CheckURL() As String
+            Get
+                Return CType(Me("CheckURL"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://wnet.nagoya-u.ac.jp/nu-wnet2/process.php")> _
+        Public ReadOnly Property LoginURL() As String
+            Get
+                Return CType(Me("LoginURL"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
