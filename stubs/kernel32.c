@@ -93,6 +93,21 @@ static void find(const char *text, const char *app, const char *key, struct spot
     }
 }
 
+/* The text of the file (NULL when it can't be read), and where app's key stands in it. */
+static char *lookup(const char *name, const char *app, const char *key, struct spot *spot)
+{
+    char path[PATH_MAX];
+    char *text;
+
+    unix_path(name, path);
+    text = load(path);
+    if (text)
+        find(text, app, key, spot);
+    else
+        spot->has_key = 0;
+    return text;
+}
+
 /* A line break to write before new lines at pos, when the line there has none. */
 static const char *break_before(const char *text, size_t pos)
 {
@@ -131,22 +146,17 @@ int WritePrivateProfileString(const char *app, const char *key, const char *valu
 int GetPrivateProfileString(const char *app, const char *key, const char *def, char *buffer, int size,
                             const char *name)
 {
-    char path[PATH_MAX];
-    char *text;
     struct spot spot;
+    char *text;
     const char *value = def ? def : "";
     size_t len = strlen(value);
 
     if (size <= 0)
         return 0;
-    unix_path(name, path);
-    text = load(path);
-    if (text) {
-        find(text, app, key, &spot);
-        if (spot.has_key) {
-            value = spot.value;
-            len = spot.value_len;
-        }
+    text = lookup(name, app, key, &spot);
+    if (spot.has_key) {
+        value = spot.value;
+        len = spot.value_len;
     }
     if (len > (size_t)size - 1)
         len = size - 1;
@@ -158,18 +168,10 @@ int GetPrivateProfileString(const char *app, const char *key, const char *def, c
 
 int GetPrivateProfileInt(const char *app, const char *key, int def, const char *name)
 {
-    char path[PATH_MAX];
-    char *text;
     struct spot spot;
-    int result = def;
+    char *text = lookup(name, app, key, &spot);
+    int result = spot.has_key ? (int)strtol(spot.value, NULL, 10) : def;
 
-    unix_path(name, path);
-    text = load(path);
-    if (text) {
-        find(text, app, key, &spot);
-        if (spot.has_key)
-            result = (int)strtol(spot.value, NULL, 10);
-    }
     free(text);
     return result;
 }
