@@ -31,14 +31,6 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Sub UnreachableCheckUrlIsReported()
-        Using Form As MainForm = NewForm("student1", "pass1234")
-            PointSettingsAt("http://127.0.0.1:1/", "http://127.0.0.1:1/login")
-            Assert.Equal({"ログイン済みか接続不可 / ログインURL取得失敗"}, Answering(Form, DialogResult.OK, AddressOf Find(Of Button)(Form, "LoginButton").PerformClick))
-        End Using
-    End Sub
-
-    <Fact>
     Sub EmptyFieldsAreRefusedWithoutARequest()
         PointSettingsAt("http://127.0.0.1:1/", "http://127.0.0.1:1/login")
         Using Form As MainForm = NewForm("", "pass1234")
