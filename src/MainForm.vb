@@ -256,6 +256,7 @@ Public Class MainForm
         ' ログイン実行終了
         Me.ToolStripStatusLabel1.Text = "ログイン中確認"
         Me.ProgressBar1.Value = 80
+        winHttp1.Option(6) = False '自動リダイレクト無効
         winHttp1.Open("GET", My.Settings.CheckURL, False)
         winHttp1.Send()
         ' ログイン確認

@@ -1,6 +1,7 @@
 ' Stand-in for the connectivity-check server and the captive portal behind MainForm.GoLogin's two URLs:
 ' an HTTP server on 127.0.0.1. The check URL answers 302 to the login URL with NASip and NASpo until the
-' client has logged in, then 200; the login URL logs a client in with a known account (200), else 401.
+' client has logged in, then 200; the login URL without a user name is the login page (200), with a known
+' account it logs the client in (200), else 401.
 ' Usage: Portal.exe <port> <ID>:<password> [<ID>:<password> ...]
 Imports System.Net
 Imports System.Threading
@@ -43,7 +44,9 @@ Public Class Portal
         Dim Password As String = Nothing
         SyncLock LoggedIn
             If request.Url.AbsolutePath = "/login" Then
-                If Query("NASip") = "127.0.0.1" AndAlso Query("NASpo") = CStr(Port) AndAlso Query("username") IsNot Nothing _
+                If Query("username") Is Nothing Then
+                    response.StatusCode = 200 ' the login page
+                ElseIf Query("NASip") = "127.0.0.1" AndAlso Query("NASpo") = CStr(Port) _
                    AndAlso Accounts.TryGetValue(Query("username"), Password) AndAlso Password = Query("password") Then
                     LoggedIn.Add(Client)
                     response.StatusCode = 200
