@@ -2,16 +2,11 @@ Imports System.Windows.Forms
 
 Public Class VerForm
 
-    Private Sub VerForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub VerForm_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Me.Timer1.Enabled = True
 
 
-        Dim name As String
-        name = My.Application.Info.ProductName.ToString
-        Dim ver As String
-        ver = My.Application.Info.Version.ToString
-
-        Me.VERSION.Text = name & " v" & ver
+        Me.VERSION.Text = My.Application.Info.ProductName & " v" & My.Application.Info.Version.ToString
 
     End Sub
 
