@@ -152,15 +152,14 @@ Public Class MainForm
         If File.Exists(SaveDir & SaveFileName) Then
             FileLoadingFlag = 1
             ' ファイル読み込み（ID）
-            Dim Mid As New StringBuilder(11)
-            GetPrivateProfileString("LoginInfo", "ID", "", Mid, 11, SaveDir & SaveFileName)
-            Me.ID.Text = Mid.ToString
+            Dim IDBuffer As New StringBuilder(11)
+            GetPrivateProfileString("LoginInfo", "ID", "", IDBuffer, 11, SaveDir & SaveFileName)
+            Me.ID.Text = IDBuffer.ToString
             ' ファイル読み込み（PASS）
-            Dim Mps As New StringBuilder(100)
-            GetPrivateProfileString("LoginInfo", "PASS", "", Mps, 100, SaveDir & SaveFileName)
+            Dim PASSBuffer As New StringBuilder(100)
+            GetPrivateProfileString("LoginInfo", "PASS", "", PASSBuffer, 100, SaveDir & SaveFileName)
             Dim Encrypt As New Encrypt.Simple3Des("hogepiyo")
-            Dim PASS_Encrypt As String = Encrypt.DecryptData(Mps.ToString)
-            Me.PASS.Text = PASS_Encrypt
+            Me.PASS.Text = Encrypt.DecryptData(PASSBuffer.ToString)
             ' ファイル読み込み（STATE_保存有無）
             Me.SaveSTATE.Checked = CBool(GetPrivateProfileInt("StateInfo", "SaveSTATE", 0, SaveDir & SaveFileName))
             ' ファイル読み込み（STATE_起動時ログイン有無）
