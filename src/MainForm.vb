@@ -209,7 +209,7 @@ Public Class MainForm
         Me.ProgressBar1.Style = ProgressBarStyle.Blocks
 
         On Error Resume Next
-        Dim ReturnValue, Sep1, Sep2, Sep3, Sep4, winHttp1, WinHttp3
+        Dim ReturnValue, URLParts, Query, NASip, NASpo, winHttp1, LoginPageURL
 
         winHttp1 = CreateObject("WinHttp.WinHttpRequest.5.1")
 
@@ -228,15 +228,15 @@ Public Class MainForm
             Return ReturnValue
         End If
         ' ログインページURL取得終了，及び，URL解析開始
-        WinHttp3 = winHttp1.GetResponseHeader("Location")
+        LoginPageURL = winHttp1.GetResponseHeader("Location")
         Me.ToolStripStatusLabel1.Text = "ログインURL解析中"
         Me.ProgressBar1.Value = 40
         Me.Refresh()
-        Sep1 = Split(WinHttp3, "?")
-        Sep2 = Split(Sep1(1), "&")
-        Sep3 = Split(Sep2(0), "=")
-        Sep4 = Split(Sep2(1), "=")
-        If Sep3(0) <> "NASip" Or Sep4(0) <> "NASpo" Then
+        URLParts = Split(LoginPageURL, "?")
+        Query = Split(URLParts(1), "&")
+        NASip = Split(Query(0), "=")
+        NASpo = Split(Query(1), "=")
+        If NASip(0) <> "NASip" Or NASpo(0) <> "NASpo" Then
             ' ログインURL解析終了
             Me.ToolStripStatusLabel1.Text = "ログインURL解析失敗"
             Me.Refresh()
@@ -250,7 +250,7 @@ Public Class MainForm
         Me.ToolStripStatusLabel1.Text = "ログイン中"
         Me.ProgressBar1.Value = 60
         Me.Refresh()
-        winHttp1.Open("GET", My.Settings.LoginURL & "?NASip=" & Sep3(1) & "&NASpo=" & Sep4(1) & "&username=" & ID & "&password=" & PASS, False)
+        winHttp1.Open("GET", My.Settings.LoginURL & "?NASip=" & NASip(1) & "&NASpo=" & NASpo(1) & "&username=" & ID & "&password=" & PASS, False)
         winHttp1.Send()
         ' ログイン実行終了
         Me.ToolStripStatusLabel1.Text = "ログイン中確認"
@@ -271,7 +271,7 @@ Public Class MainForm
         Me.ToolStripStatusLabel1.Text = "ログイン成功"
         Me.ProgressBar1.Value = 100
         Me.Refresh()
-        Dim MyResult As MsgBoxResult = MsgBox(winHttp1.Status & " " & winHttp1.StatusText & vbCrLf & "logged in NAS = " & Sep3(1) & ":" & Sep4(1) & vbCrLf & vbCrLf & "プログラムを終了しますか？", MsgBoxStyle.YesNo, "ログイン成功")
+        Dim MyResult As MsgBoxResult = MsgBox(winHttp1.Status & " " & winHttp1.StatusText & vbCrLf & "logged in NAS = " & NASip(1) & ":" & NASpo(1) & vbCrLf & vbCrLf & "プログラムを終了しますか？", MsgBoxStyle.YesNo, "ログイン成功")
         ' 終了する場合
         If MyResult = MsgBoxResult.Yes Then
             ReturnValue = 0
