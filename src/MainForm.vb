@@ -177,10 +177,10 @@ Public Class MainForm
     End Function
 
     Private Function CheckConnection()
-        Dim Sta As Integer, ReturnValue As Integer = 0
+        Dim Flags As Integer, ReturnValue As Integer = 0
 
         ' インターネット接続が確立していない場合
-        If Not InternetGetConnectedState(Sta, 0) Then
+        If Not InternetGetConnectedState(Flags, 0) Then
             ReturnValue = 1
         End If
 
