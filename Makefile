@@ -12,8 +12,10 @@ ACCOUNT := student1:pass1234
 stubs/lib%.so: stubs/%.c
 	gcc -shared -fPIC -Wall -o $@ $<
 
+# Built before Xvfb starts: a build inside xvfb-run now and then left the tests unable to open the display.
 test: $(STUBS)
-	$(RUNENV) appdata=$$(mktemp -d) $(XVFB) dotnet test tests
+	dotnet build tests
+	$(RUNENV) appdata=$$(mktemp -d) $(XVFB) dotnet test tests --no-build
 
 # The portal stand-in answers at 127.0.0.1:$(PORTAL_PORT) while the program runs, for the account $(ACCOUNT).
 run: $(STUBS)
